@@ -256,6 +256,9 @@ Public Class InnerZipMaker
                         UpdateBytes(e.BytesTransferred, e.TotalBytesToTransfer)
                         RaiseEvent InnerZipMakerStateChanged(Me, New InnerZipMakerStateChanged(String.Format("Saving : ({0:P02})", _ZipPercent), Nothing))
                     End If
+                    ' An entry whose data does not shrink is read a second time from 0; only its first
+                    ' run is counted.
+                    If e.BytesTransferred = e.TotalBytesToTransfer Then _Update = False
                 Case ZipProgressEventType.Error_Saving
                     ' The event carries no exception, so a generic IOException is recorded
                     ' instead.

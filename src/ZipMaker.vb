@@ -393,10 +393,16 @@ Public Class ZipMaker
                     _StartTime = DateTime.Now.TimeOfDay
                     RaiseEvent ZipSavingStarted(Me, Nothing)
                 Case ZipProgressEventType.Saving_BeforeWriteEntry
+                    _Update = True
                     RaiseEvent ZipEntryReady(Me, New ZipEntryReadyEventArgs(e.CurrentEntry.FileName))
                 Case ZipProgressEventType.Saving_EntryBytesRead
-                    UpdateBytes(e.BytesTransferred, e.TotalBytesToTransfer)
-                    RaiseEvent ZipSavingUpdated(Me, Nothing)
+                    ' An entry whose data does not shrink is read a second time from 0; only its first
+                    ' run is counted.
+                    If _Update Then
+                        UpdateBytes(e.BytesTransferred, e.TotalBytesToTransfer)
+                        RaiseEvent ZipSavingUpdated(Me, Nothing)
+                    End If
+                    If e.BytesTransferred = e.TotalBytesToTransfer Then _Update = False
                 Case ZipProgressEventType.Error_Saving  ' Executed But Not Raised By Ionic
                     _ZipSavingError = New IOException("In / Out Error Occured When Saving Zip File")
                     Me.CancelZip()
