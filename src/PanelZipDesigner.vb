@@ -782,21 +782,18 @@ Public Class PanelZipDesigner
     ''' </summary>
     Private Sub SomeInnerZipNodeCreated(ByVal sender As Object, ByVal e As ZipSavingFinishedEventArgs)
         RemoveHandler DirectCast(sender, ZipNode).InnerZipNodeCreated, AddressOf SomeInnerZipNodeCreated
-        Dim updaterfilespaths As New List(Of String), updaterfolderpath As ComponentFactory.Krypton.Toolkit.KryptonTreeNode
+        Dim updaterfilespaths As New List(Of String)
         For Each x As FileNode In e.ReplacementFilesNodes
             updaterfilespaths.Add(x.SourcePath)
         Next
         ' Icons are registered before the nodes are added, so their extension keys resolve in the
         ' image list.
         Me.UpdateImagesList(updaterfilespaths.ToArray)
-        ' The parent is read before Delete below, which takes the node out of the tree.
-        updaterfolderpath = DirectCast(DirectCast(sender, ZipNode).Parent, ComponentFactory.Krypton.Toolkit.KryptonTreeNode)
-        For Each x As FileNode In e.ReplacementFilesNodes
-            DirectCast(updaterfolderpath, IContainable).AddFileNode(x)
-        Next
         ' Maker is read before the node is deleted.
         _TempsLocations.Add(DirectCast(sender, ZipNode).Maker.TempZipLocation)
-        DirectCast(sender, ZipNode).Delete()
+        ' Replace adds the files to the zip's parent with the zip's own entry settings, then
+        ' deletes the zip node.
+        DirectCast(sender, ZipNode).Replace(e.ReplacementFilesNodes)
         _InnersSaved += 1
         ShowInnerZipsStats()
         ' With the finished node gone from InnerZipNodes, the empty-list branch eventually raises
