@@ -426,6 +426,7 @@ Public Class PanelZipDesigner
         ' TargetInvocationException. SelectNode also re-enables the tree that the callers
         ' disabled.
         SelectNode(DirectCast(e.Result, ComponentFactory.Krypton.Toolkit.KryptonTreeNode))
+        If _DroppedFolders.Count > 0 Then ImportFolder(_DroppedFolders.Dequeue)
     End Sub
 
     Private Sub ZipTreeView_BeforeLabelEdit(sender As Object, e As NodeLabelEditEventArgs) Handles ZipTreeView.BeforeLabelEdit
@@ -479,17 +480,84 @@ Public Class PanelZipDesigner
         End If
         RaiseEvent NodeSelected(Me, New NodeSelectedEventArgs(_SelectedNode, _VisualState))
     End Sub
+    ''' <summary>
+    ''' The node dragged inside the tree while DoDragDrop runs; Nothing for files dragged in from
+    ''' outside.
+    ''' </summary>
+    Private _DraggedNode As ComponentFactory.Krypton.Toolkit.KryptonTreeNode
+    ''' <summary>
+    ''' Folders dropped together are imported one after another, since the worker takes one job at
+    ''' a time.
+    ''' </summary>
+    Private _DroppedFolders As New Queue(Of String)
     Private Sub ZipTreeView_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles ZipTreeView.ItemDrag
-
+        ' The root can't be moved.
+        If e.Item Is _RootZipNode Then Exit Sub
+        _DraggedNode = e.Item
+        ZipTreeView.DoDragDrop(e.Item, DragDropEffects.Move)
+        _DraggedNode = Nothing
     End Sub
     Private Sub ZipTreeView_DragEnter(sender As Object, e As DragEventArgs) Handles ZipTreeView.DragEnter
-
+        e.Effect = DropEffect(e)
     End Sub
     Private Sub ZipTreeView_DragOver(sender As Object, e As DragEventArgs) Handles ZipTreeView.DragOver
-
+        e.Effect = DropEffect(e)
     End Sub
     Private Sub ZipTreeView_DragDrop(sender As Object, e As DragEventArgs) Handles ZipTreeView.DragDrop
-
+        Dim effect As DragDropEffects = DropEffect(e), target As ComponentFactory.Krypton.Toolkit.KryptonTreeNode = DropTarget(e)
+        If effect = DragDropEffects.Move Then
+            MoveNode(_DraggedNode, target)
+        ElseIf effect = DragDropEffects.Copy Then
+            ' Dropped files and folders go through Import Files and Import Folder, into the node
+            ' under the pointer.
+            Dim paths As String() = e.Data.GetData(DataFormats.FileDrop)
+            For Each p As String In paths
+                If IO.Directory.Exists(p) Then _DroppedFolders.Enqueue(p)
+            Next
+            Dim filespaths As String() = paths.Where(AddressOf IO.File.Exists).ToArray
+            SelectNode(target)
+            If filespaths.Length > 0 Then
+                ImportFiles(filespaths)
+            ElseIf _DroppedFolders.Count > 0 Then
+                ImportFolder(_DroppedFolders.Dequeue)
+            End If
+        End If
+    End Sub
+    ''' <summary>
+    ''' Only a zip or a folder node takes a drop, and nothing is taken while the designer is busy
+    ''' or creating. A node can't go into itself or below itself.
+    ''' </summary>
+    Private Function DropEffect(e As DragEventArgs) As DragDropEffects
+        Dim target As ComponentFactory.Krypton.Toolkit.KryptonTreeNode = DropTarget(e)
+        If _DesignWorker.IsBusy OrElse _IsCreating OrElse Not TypeOf target Is IContainable Then Return DragDropEffects.None
+        If _DraggedNode IsNot Nothing Then
+            Dim p As TreeNode = target
+            While p IsNot Nothing
+                If p Is _DraggedNode Then Return DragDropEffects.None
+                p = p.Parent
+            End While
+            Return DragDropEffects.Move
+        End If
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then Return DragDropEffects.Copy
+        Return DragDropEffects.None
+    End Function
+    Private Function DropTarget(e As DragEventArgs) As ComponentFactory.Krypton.Toolkit.KryptonTreeNode
+        Return ZipTreeView.GetNodeAt(ZipTreeView.PointToClient(New Point(e.X, e.Y)))
+    End Function
+    ''' <summary>
+    ''' The node's size leaves its old branch, then the target adds it as the Add... methods do:
+    ''' the size goes up the new branch and the node inherits the target's settings.
+    ''' </summary>
+    Private Sub MoveNode(ByVal node As ComponentFactory.Krypton.Toolkit.KryptonTreeNode, ByVal target As IContainable)
+        If TypeOf node Is FileNode Then
+            DirectCast(node, FileNode).Delete()
+            target.AddFileNode(node)
+        Else
+            DirectCast(node.Parent, IContainable).UpdateSize(-DirectCast(node, IContainable).Size)
+            node.Remove()
+            If TypeOf node Is FolderNode Then target.AddFolderNode(node) Else target.AddZipNode(node)
+        End If
+        SelectNode(node)
     End Sub
 
     Private Sub SetVisualState(ByVal state As DesignerVisualState)
