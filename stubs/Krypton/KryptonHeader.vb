@@ -56,17 +56,19 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
 
         Friend Sub SetButtons(specs As IEnumerable(Of ButtonSpec))
-            For Each v In _Views
+            SuspendLayout()
+            Dim old As ButtonSpecView() = _Views.ToArray
+            _Views.Clear()
+            For Each v In old
                 Controls.Remove(v)
                 v.Dispose()
             Next
-            _Views.Clear()
             For Each spec In specs
                 Dim v As New ButtonSpecView(spec, Me)
                 _Views.Add(v)
                 Controls.Add(v)
             Next
-            PerformLayout()
+            ResumeLayout(True)
         End Sub
 
         Private Function IsFar(v As ButtonSpecView) As Boolean
@@ -166,20 +168,43 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
 
         ''' <summary>
-        ''' What the button shows: its Text, or, with none, its ToolTipTitle, so that a button whose
-        ''' image is a blank placeholder can still be told apart.
+        ''' What the button shows: its Text or, with none, its ToolTipTitle in a small font, over its
+        ''' image, so that a button whose image is a blank placeholder can still be told apart. A
+        ''' button in a vertical header shows the first letter of the title alone.
         ''' </summary>
-        Private Function Caption(vertical As Boolean) As String
-            Dim t As String = If(String.IsNullOrEmpty(Spec.Text), If(Spec.ToolTipTitle, ""), Spec.Text)
-            If vertical AndAlso t.Length > 1 Then t = t.Substring(0, 1)
+        Private Function Caption() As String
+            If Not String.IsNullOrEmpty(Spec.Text) Then Return Spec.Text
+            Dim t As String = If(Spec.ToolTipTitle, "")
+            If _Header.Vertical AndAlso t.Length > 1 Then t = t.Substring(0, 1)
             Return t
         End Function
 
+        Private ReadOnly Property FromTitle As Boolean
+            Get
+                Return String.IsNullOrEmpty(Spec.Text)
+            End Get
+        End Property
+
+        Private ReadOnly Property CaptionFont As Font
+            Get
+                If _SmallFont Is Nothing Then _SmallFont = New Font(_Header.Font.FontFamily, 6.5F)
+                Return If(FromTitle, _SmallFont, _Header.Font)
+            End Get
+        End Property
+        Private _SmallFont As Font
+
         Friend Function Extent(vertical As Boolean, thick As Integer) As Integer
-            Dim c As String = Caption(vertical)
             If vertical Then Return 20
-            Dim w As Integer = If(c.Length = 0, 0, TextRenderer.MeasureText(c, _Header.Font).Width)
-            If Spec.Image IsNot Nothing Then w += 18
+            Dim w As Integer = 0
+            If FromTitle Then
+                ' The title is wrapped, a word a line.
+                For Each word In Caption.Split(" "c)
+                    w = Math.Max(w, TextRenderer.MeasureText(word, CaptionFont).Width)
+                Next
+            Else
+                If Caption.Length > 0 Then w = TextRenderer.MeasureText(Caption, CaptionFont).Width
+                If Spec.Image IsNot Nothing Then w += 18
+            End If
             Return Math.Max(w + 4, 20)
         End Function
 
@@ -219,20 +244,23 @@ Namespace ComponentFactory.Krypton.Toolkit
             If Spec.Checked = ButtonCheckState.Checked OrElse (_Hot AndAlso Enabled) Then e.Graphics.DrawRectangle(SystemPens.ControlDarkDark, r)
             Dim x As Integer = 2
             If Spec.Image IsNot Nothing Then
+                Dim ix As Integer = If(FromTitle, (Width - 16) \ 2, x)
                 If Enabled Then
-                    e.Graphics.DrawImage(Spec.Image, x, (Height - 16) \ 2, 16, 16)
+                    e.Graphics.DrawImage(Spec.Image, ix, (Height - 16) \ 2, 16, 16)
                 Else
-                    ControlPaint.DrawImageDisabled(e.Graphics, Spec.Image, x, (Height - 16) \ 2, Color.Transparent)
+                    ControlPaint.DrawImageDisabled(e.Graphics, Spec.Image, ix, (Height - 16) \ 2, Color.Transparent)
                 End If
-                x += 18
+                If Not FromTitle Then x += 18
             End If
             Dim fore As Color = If(Enabled, SystemColors.ControlText, SystemColors.GrayText)
-            TextRenderer.DrawText(e.Graphics, Caption(_Header.Vertical), _Header.Font, New Rectangle(x, 0, Width - x, Height), fore, TextFormatFlags.VerticalCenter Or TextFormatFlags.Left)
+            Dim flags As TextFormatFlags = TextFormatFlags.VerticalCenter Or If(FromTitle, TextFormatFlags.HorizontalCenter Or TextFormatFlags.WordBreak, TextFormatFlags.Left)
+            TextRenderer.DrawText(e.Graphics, Caption, CaptionFont, New Rectangle(x, 0, Width - x, Height), fore, flags)
         End Sub
 
         Protected Overrides Sub Dispose(disposing As Boolean)
             RemoveHandler Spec.Changed, AddressOf SpecChanged
             If Spec.View Is Me Then Spec.View = Nothing
+            If _SmallFont IsNot Nothing Then _SmallFont.Dispose()
             MyBase.Dispose(disposing)
         End Sub
     End Class
