@@ -106,6 +106,9 @@ Public Class ZipperProgressViewer
         End Get
     End Property
     Private Sub _ZipMaker_ZipMakeStarted(sender As Object, e As ZipMakingEventArgs) Handles _ZipMaker.ZipMakeStarted
+        ' ZipMaker raises this and the next events on its workers' threads: the controls are changed
+        ' on their own thread.
+        If InvokeRequired Then Invoke(New EventHandler(Of ZipMakingEventArgs)(AddressOf _ZipMaker_ZipMakeStarted), sender, e) : Exit Sub
         Dim _MakeString As String = String.Format("Loading ({0:P02})", e.MakePercent)
         KL_Status.Text = String.Format("{0} : {1}/{2} - {3}/{4}", _
                                       _MakeString, _
@@ -115,6 +118,7 @@ Public Class ZipperProgressViewer
                                       StringFromSize(e.TotalSize, 2))
     End Sub
     Private Sub _ZipMaker_ZipMakeUpdated(sender As Object, e As ZipMakingEventArgs) Handles _ZipMaker.ZipMakeUpdated
+        If InvokeRequired Then Invoke(New EventHandler(Of ZipMakingEventArgs)(AddressOf _ZipMaker_ZipMakeUpdated), sender, e) : Exit Sub
         Dim _MakeString As String = String.Format("Loading ({0:P02})", e.MakePercent)
         KL_Status.Text = String.Format("{0} : {1}/{2} - {3}/{4}", _
                                       _MakeString, _
@@ -136,6 +140,7 @@ Public Class ZipperProgressViewer
         _ZipMaker.SaveZip(_ZipLocation)
     End Sub
     Private Sub _ZipMaker_ZipSavingStarted(sender As Object, e As EventArgs) Handles _ZipMaker.ZipSavingStarted
+        If InvokeRequired Then Invoke(New EventHandler(Of EventArgs)(AddressOf _ZipMaker_ZipSavingStarted), sender, e) : Exit Sub
         Call ShowStartingFields()
         ' The Cancel and Abort buttons stay disabled from load until saving starts. They are
         ' disabled again after a cancel.
@@ -144,6 +149,7 @@ Public Class ZipperProgressViewer
         KL_Status.Text = _SaveString
     End Sub
     Private Sub _ZipMaker_ZipEntryReady(sender As Object, e As ZipEntryReadyEventArgs) Handles _ZipMaker.ZipEntryReady
+        If InvokeRequired Then Invoke(New EventHandler(Of ZipEntryReadyEventArgs)(AddressOf _ZipMaker_ZipEntryReady), sender, e) : Exit Sub
         ' The image list is keyed by extension with its dot, as GetExtension returns it, for
         ' example ".txt".
         ShowEntryHeading(ZDesigner.Designer.ImagesList.Images(IO.Path.GetExtension(e.EntryFileName)), IO.Path.GetFileName(e.EntryFileName))
@@ -151,6 +157,7 @@ Public Class ZipperProgressViewer
         KL_Status.Text = _SaveString
     End Sub
     Private Sub _ZipMaker_ZipSavingUpdated(sender As Object, e As EventArgs) Handles _ZipMaker.ZipSavingUpdated
+        If InvokeRequired Then Invoke(New EventHandler(Of EventArgs)(AddressOf _ZipMaker_ZipSavingUpdated), sender, e) : Exit Sub
         ' Batches the label and bar updates into a single layout pass for each progress tick.
         Me.SuspendLayout()
         Call ShowZipProgress()

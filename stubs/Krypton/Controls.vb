@@ -2,6 +2,16 @@
 ' Windows Forms ones, with the palette settings kept as plain values.
 Namespace ComponentFactory.Krypton.Toolkit
 
+    Friend Module Threads
+        ''' <summary>
+        ''' ZippoLib changes controls from its workers' threads, which Mono's Windows Forms does not
+        ''' bear: such a change is posted to the control's own thread.
+        ''' </summary>
+        Friend Sub OnOwnThread(c As Control, change As Action)
+            If c.InvokeRequired Then c.BeginInvoke(change) Else change()
+        End Sub
+    End Module
+
     Public Class LabelValues
         Private ReadOnly _Owner As Control
 
@@ -31,6 +41,15 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public ReadOnly Property Values As LabelValues
         Public ReadOnly Property StateCommon As New PaletteTriple
+
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                OnOwnThread(Me, Sub() MyBase.Text = value)
+            End Set
+        End Property
 
         Public Property LabelStyle As LabelStyle
             Get
@@ -70,10 +89,6 @@ Namespace ComponentFactory.Krypton.Toolkit
 
     Public Class KryptonListBox
         Inherits ListBox
-    End Class
-
-    Public Class KryptonButton
-        Inherits Button
     End Class
 
 End Namespace

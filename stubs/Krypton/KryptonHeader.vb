@@ -11,7 +11,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         Friend ReadOnly Tips As New ToolTip
 
         Public Sub New()
-            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
+SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
             Values = New HeaderValues
             AddHandler ButtonSpecs.ListChanged, Sub() SetButtons(ButtonSpecs)
             Size = New Size(200, 26)
@@ -52,7 +52,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Property
 
         Private Sub ValuesChanged(sender As Object, e As EventArgs)
-            Invalidate()
+            OnOwnThread(Me, AddressOf Invalidate)
         End Sub
 
         Friend Sub SetButtons(specs As IEnumerable(Of ButtonSpec))
@@ -209,6 +209,10 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Function
 
         Private Sub SpecChanged(sender As Object, e As EventArgs)
+            If InvokeRequired Then
+                BeginInvoke(New EventHandler(AddressOf SpecChanged), sender, e)
+                Exit Sub
+            End If
             If IsDisposed Then Exit Sub
             MyBase.Enabled = Spec.Enabled <> ButtonEnabled.False
             Visible = Spec.Visible

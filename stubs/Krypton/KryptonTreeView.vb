@@ -13,7 +13,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(value As String)
                 _LongText = value
-                If TreeView IsNot Nothing AndAlso TreeView.IsHandleCreated Then TreeView.Invalidate()
+                If TreeView IsNot Nothing AndAlso TreeView.IsHandleCreated Then OnOwnThread(TreeView, AddressOf TreeView.Invalidate)
             End Set
         End Property
     End Class
@@ -29,6 +29,19 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Shadows Property BorderStyle As PaletteBorderStyle = PaletteBorderStyle.InputControlStandalone
         Public Property ItemStyle As ButtonStyle = ButtonStyle.ListItem
         Public ReadOnly Property StateCommon As New PaletteTriple
+
+        Public Shadows Property Enabled As Boolean
+            Get
+                Return MyBase.Enabled
+            End Get
+            Set(value As Boolean)
+                OnOwnThread(Me, Sub() MyBase.Enabled = value)
+            End Set
+        End Property
+
+        Public Overrides Sub Refresh()
+            OnOwnThread(Me, AddressOf MyBase.Refresh)
+        End Sub
 
         Protected Overrides Sub OnDrawNode(e As DrawTreeNodeEventArgs)
             MyBase.OnDrawNode(e)
