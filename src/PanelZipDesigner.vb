@@ -249,7 +249,9 @@ Public Class PanelZipDesigner
             _var_new.AddFileNode(fn)
         Next
         ' The new folder takes only the old node's text and children, and the parent's
-        ' AddFolderNode decides where it goes.
+        ' AddFolderNode decides where it goes. The old node's size leaves the parent first, since
+        ' AddFolderNode adds the new one's.
+        DirectCast(_parent, IContainable).UpdateSize(-_var_old.Size)
         _parent.Nodes.Remove(_var_old)
         DirectCast(_parent, IContainable).AddFolderNode(_var_new)
         SelectNode(_var_new)
@@ -276,6 +278,7 @@ Public Class PanelZipDesigner
             _var_old.Nodes.Remove(fn)
             _var_new.AddFileNode(fn)
         Next
+        DirectCast(_parent, IContainable).UpdateSize(-_var_old.Size)
         _parent.Nodes.Remove(_var_old)
         DirectCast(_parent, IContainable).AddZipNode(_var_new)
         SelectNode(_var_new)
