@@ -387,12 +387,7 @@ Public Class PanelZipDesigner
                         Next
                     Else
                         _RootZipNode.Delete()
-                        _RootZipNode = Nothing
-                        _FilesList = Nothing
-                        _FilesList = New List(Of String)
-                        ZipTreeView.Enabled = False
-                        RaiseEvent RootZipNodeDeleted(Me, Nothing)
-                        SetVisualState(DesignerVisualState.Initial)
+                        ResetDesign()
                     End If
                 End If
                 e.Result = tn
@@ -410,7 +405,23 @@ Public Class PanelZipDesigner
                     _FilesList.Remove(f)
                 Next
                 e.Result = _node
+                ' A root left empty deletes itself, and the designer is reset as for a deleted root.
+                If _RootZipNode.TreeView Is Nothing Then
+                    ResetDesign()
+                    e.Result = Nothing
+                End If
         End Select
+    End Sub
+    ''' <summary>
+    ''' Once the root has left the tree, the design starts again from the Initial state.
+    ''' </summary>
+    Private Sub ResetDesign()
+        _RootZipNode = Nothing
+        _FilesList = Nothing
+        _FilesList = New List(Of String)
+        ZipTreeView.Enabled = False
+        RaiseEvent RootZipNodeDeleted(Me, Nothing)
+        SetVisualState(DesignerVisualState.Initial)
     End Sub
     Private Sub _DesignWorker_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles _DesignWorker.ProgressChanged
         Dim args As Object() = e.UserState
