@@ -37,6 +37,8 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public Sub New()
             Values = New LabelValues(Me)
             BackColor = Color.Transparent
+            ' A label sizes itself to its text.
+            AutoSize = True
         End Sub
 
         Public ReadOnly Property Values As LabelValues

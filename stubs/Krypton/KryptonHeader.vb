@@ -11,7 +11,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         Friend ReadOnly Tips As New ToolTip
 
         Public Sub New()
-SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
+            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint, True)
             Values = New HeaderValues
             AddHandler ButtonSpecs.ListChanged, Sub() SetButtons(ButtonSpecs)
             Size = New Size(200, 26)
@@ -20,7 +20,6 @@ SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuff
         Public ReadOnly Property ButtonSpecs As New ButtonSpecCollection(Of ButtonSpecAny)
         Public ReadOnly Property StateCommon As New PaletteTriple
         Public Property HeaderStyle As HeaderStyle = HeaderStyle.Primary
-        Public Property AllowButtonSpecToolTips As Boolean = True
 
         ''' <summary>A size set while the layout was suspended is laid out here.</summary>
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
