@@ -45,11 +45,7 @@ Public Class PanelEntrySetter
     Sub Apply()
         Dim es As EntrySettings = DirectCast(_TargetNode, ISettable).EntrySettings
 
-        Select Case KCB_Entry_Method.SelectedIndex
-            Case 0 : es.Method = CompressionMethod.None
-            Case 1 : es.Method = CompressionMethod.Deflate
-            Case 2 : es.Method = CompressionMethod.BZip2
-        End Select
+        es.Method = Methods(KCB_Entry_Method.SelectedIndex)
         es.Level = CType(KCB_Entry_Level.SelectedIndex, CompressionLevel)
         es.Encryption = CType(KCB_Entry_Encryption.SelectedIndex, EncryptionAlgorithm)
         ' An empty box means no password: any non-Nothing password, even "", makes the zip entry

@@ -68,11 +68,7 @@ Public Class PanelFilters
     Private Sub KCB_Filter_Method_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KCB_Filter_Method.SelectedIndexChanged
         Dim f As Filter = SelectedFilter
         If f Is Nothing Then Exit Sub
-        Select Case KCB_Filter_Method.SelectedIndex
-            Case 0 : f.Method = CompressionMethod.None
-            Case 1 : f.Method = CompressionMethod.Deflate
-            Case 2 : f.Method = CompressionMethod.BZip2
-        End Select
+        f.Method = Methods(KCB_Filter_Method.SelectedIndex)
     End Sub
 
     Private Sub KCB_Filter_Method_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KCB_Filter_Method.SelectionChangeCommitted

@@ -7,8 +7,6 @@ Imports Ionic.Zip
 ''' </summary>
 Public Class PanelZipSetter
 
-    ' KCB_Method lists the methods in the order of Utilities.ToIndex.
-    Private Shared ReadOnly Methods() As CompressionMethod = {CompressionMethod.None, CompressionMethod.Deflate, CompressionMethod.BZip2}
     Private Shared ReadOnly Encodings() As System.Text.EncodingInfo = System.Text.Encoding.GetEncodings()
 
     Private ReadOnly _Settings As New ZipSettings

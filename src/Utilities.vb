@@ -145,6 +145,10 @@ Public Module Utilities
 
     End Function
     ''' <summary>
+    ''' The methods in the order of ToIndex: a method list's index gives its method.
+    ''' </summary>
+    Friend ReadOnly Methods As Ionic.Zip.CompressionMethod() = {CompressionMethod.None, CompressionMethod.Deflate, CompressionMethod.BZip2}
+    ''' <summary>
     ''' Returns -1 for any unlisted method, so callers must handle it.
     ''' </summary>
     Public Function ToIndex(ByVal method As Ionic.Zip.CompressionMethod) As Integer
