@@ -1,14 +1,15 @@
 Imports ComponentFactory.Krypton.Toolkit
 
 ''' <summary>
-''' PanelZipDesigner driven through its public methods, hosted in a Form, as a host would.
+''' PanelZipDesigner driven through its public methods and its tree's drag events, hosted in a
+''' Form, as a host would.
 ''' </summary>
 Public Class DesignerTests
 
     ''' <summary>
     ''' Imports run in the designer's worker, which disables the tree until it is done.
     ''' </summary>
-    Private Shared Sub Import(d As PanelZipDesigner, ParamArray paths As String())
+    Friend Shared Sub Import(d As PanelZipDesigner, ParamArray paths As String())
         d.ImportFiles(paths)
         Sandbox.Pump(Function() d.ZipTreeView.Enabled)
     End Sub
@@ -26,6 +27,18 @@ Public Class DesignerTests
 
     Private Shared Function Sources(c As IContainable) As String()
         Return c.FilesNodes.Select(Function(f) Path.GetFileName(f.SourcePath)).ToArray
+    End Function
+
+    ''' <summary>
+    ''' Raises a drag event on the tree as Windows Forms does, at the screen point of the node's
+    ''' centre; returns the effect the handler set.
+    ''' </summary>
+    Private Shared Function Drag(d As PanelZipDesigner, method As String, target As TreeNode, data As DataObject) As DragDropEffects
+        target.EnsureVisible()
+        Dim b = target.Bounds, p = d.ZipTreeView.PointToScreen(New Point(b.X + b.Width \ 2, b.Y + b.Height \ 2))
+        Dim e As New DragEventArgs(data, 0, p.X, p.Y, DragDropEffects.Copy Or DragDropEffects.Move, DragDropEffects.None)
+        Sandbox.Raise(d.ZipTreeView, method, e)
+        Return e.Effect
     End Function
 
     <Fact>
@@ -209,6 +222,61 @@ Public Class DesignerTests
             Next
             Assert.Equal({"Backup"}, reported)
             Assert.Equal({"Backup", "Backup", "a.txt"}, {root.Text, root.ZipNodes(0).Text, root.FilesNodes(0).Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilesAndFoldersDroppedFromOutsideAreImportedIntoTheNodeUnderThePointer()
+        Dim d As New PanelZipDesigner
+        Using s As New Sandbox(d)
+            Dim a = s.MakeFile("a.txt", "aaa"), b = s.MakeFile("b.txt", "bb")
+            s.MakeFile("src/x.txt", "xx")
+            d.NewZip(ZipType.SimpleZip)
+            d.NewFolder()
+            Dim root = d.RootZipNode, folder = root.FoldersNodes.Single
+            Dim files As New DataObject(DataFormats.FileDrop, {a, b})
+            Assert.Equal(DragDropEffects.Copy, Drag(d, "OnDragEnter", folder, files))
+            Drag(d, "OnDragDrop", folder, files)
+            Sandbox.Pump(Function() d.ZipTreeView.Enabled)
+            Assert.Equal({"a.txt", "b.txt"}, Sources(folder))
+            Assert.Equal(DragDropEffects.None, Drag(d, "OnDragOver", folder.FilesNodes(0), files))
+            ' The folder is imported once the files are: a.txt is in the design already.
+            Drag(d, "OnDragDrop", root, New DataObject(DataFormats.FileDrop, {Path.Combine(s.Dir, "src"), a}))
+            Sandbox.Pump(Function() d.ZipTreeView.Enabled)
+            Assert.Empty(root.FilesNodes)
+            Dim src = root.FoldersNodes.Last
+            Assert.Equal({"src", "x.txt"}, {src.Text, Sources(src).Single})
+            Assert.Equal(7L, root.Size)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ANodeMovedInTheTreeTakesItsSizeToTheTargetButNotIntoItself()
+        Dim d As New PanelZipDesigner
+        Using s As New Sandbox(d)
+            d.NewZip(ZipType.SimpleZip)
+            Dim root = d.RootZipNode
+            d.NewFolder()
+            d.NewZip(ZipType.SimpleZip)
+            Dim a = root.FoldersNodes.Single, zip = root.ZipNodes.Single
+            d.SelectNode(a)
+            d.NewFolder()
+            Dim moved = a.FoldersNodes.Single
+            d.SelectNode(moved)
+            d.NewFolder()
+            Import(d, s.MakeFile("x.txt", "xxx"))
+            d.SelectNode(root)
+            ' DoDragDrop blocks until the mouse button is released, which a test cannot do: the
+            ' dragged node is set as ItemDrag sets it.
+            GetType(PanelZipDesigner).GetField("_DraggedNode", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(d, moved)
+            Dim data As New DataObject(moved)
+            Assert.Equal(DragDropEffects.None, Drag(d, "OnDragOver", moved, data))
+            Assert.Equal(DragDropEffects.None, Drag(d, "OnDragOver", moved.FoldersNodes.Single, data))
+            Assert.Equal(DragDropEffects.Move, Drag(d, "OnDragOver", zip, data))
+            Drag(d, "OnDragDrop", zip, data)
+            Assert.Same(zip, moved.Parent)
+            Assert.Same(moved, d.SelectedNode)
+            Assert.Equal({0L, 3L, 3L}, {a.Size, zip.Size, root.Size})
         End Using
     End Sub
 

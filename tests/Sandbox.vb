@@ -83,6 +83,13 @@ Public Class Sandbox
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Raises a control's event as Windows Forms does, through its protected On... method.
+    ''' </summary>
+    Shared Sub Raise(c As Control, method As String, e As EventArgs)
+        c.GetType.GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {e.GetType}, Nothing).Invoke(c, {e})
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If _Form IsNot Nothing Then _Form.Dispose()
         SynchronizationContext.SetSynchronizationContext(_Context)
