@@ -48,7 +48,6 @@ Namespace ComponentFactory.Krypton.Toolkit
             If e.Bounds.IsEmpty Then Exit Sub
             Dim selected As Boolean = (e.State And TreeNodeStates.Selected) <> 0
             Dim fore As Color = If(selected AndAlso Focused, SystemColors.HighlightText, ForeColor)
-            Dim textRect As Rectangle = e.Bounds
             If selected Then
                 e.Graphics.FillRectangle(If(Focused, SystemBrushes.Highlight, SystemBrushes.ControlLight), e.Bounds)
             End If
