@@ -49,7 +49,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Private _Image As Image
         Private _Enabled As ButtonEnabled = ButtonEnabled.True
         Private _Checked As ButtonCheckState = ButtonCheckState.NotCheckButton
-        Private _Visible As Boolean = True
 
         Public Event Click As EventHandler
         ''' <summary>Raised when anything the button shows changes.</summary>
@@ -98,16 +97,6 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Get
             Set(value As ButtonCheckState)
                 _Checked = value
-                OnChanged()
-            End Set
-        End Property
-
-        Public Property Visible As Boolean
-            Get
-                Return _Visible
-            End Get
-            Set(value As Boolean)
-                _Visible = value
                 OnChanged()
             End Set
         End Property

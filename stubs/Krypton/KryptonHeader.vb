@@ -89,21 +89,18 @@ Namespace ComponentFactory.Krypton.Toolkit
             Dim pos As Integer = 2
             For i As Integer = _Views.Count - 1 To 0 Step -1
                 Dim v = _Views(i)
-                If IsFar(v) OrElse Not v.Spec.Visible Then Continue For
+                If IsFar(v) Then Continue For
                 pos += Place(v, pos, thick)
             Next
             _ContentStart = pos
             pos = length - 2
             For i As Integer = 0 To _Views.Count - 1
                 Dim v = _Views(i)
-                If Not IsFar(v) OrElse Not v.Spec.Visible Then Continue For
+                If Not IsFar(v) Then Continue For
                 pos -= v.Extent(_Vertical, thick)
                 Place(v, pos, thick)
             Next
             _ContentEnd = pos
-            For Each v In _Views
-                v.Visible = v.Spec.Visible
-            Next
             Invalidate()
         End Sub
 
@@ -214,7 +211,6 @@ Namespace ComponentFactory.Krypton.Toolkit
             End If
             If IsDisposed Then Exit Sub
             MyBase.Enabled = Spec.Enabled <> ButtonEnabled.False
-            Visible = Spec.Visible
             _Header.Tips.SetToolTip(Me, If(Spec.ToolTipTitle, ""))
             If sender IsNot Nothing Then _Header.PerformLayout()
             Invalidate()
