@@ -83,7 +83,7 @@ Public Class FileNode
     ''' </summary>
     Public ReadOnly Property FullZipPath As String
         Get
-            Return Me.ZipPath & "\" & Path.GetFileName(_SourcePath)
+            Return Me.ZipPath & Path.GetFileName(_SourcePath)
         End Get
     End Property
 

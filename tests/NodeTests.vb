@@ -20,6 +20,7 @@ Public Class NodeTests
             root.AddFileNode(c)
             Assert.Equal({1000L, 1300L, 1320L}, {inner.Size, folder.Size, root.Size})
             Assert.Equal(1320L, root.ZipSettings.Splitting.Size)
+            Assert.Equal({"Folder\b.txt", "c.txt"}, {b.FullZipPath, c.FullZipPath})
             Assert.Equal({a.SourcePath}, inner.Delete())
             Assert.Empty(folder.ZipNodes)
             Assert.Equal({300L, 320L}, {folder.Size, root.Size})
