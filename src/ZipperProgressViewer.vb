@@ -183,7 +183,7 @@ Public Class ZipperProgressViewer
         ' Infinity here instead of throwing.
         KL_Status.Text = String.Format("{0} - Size ({1}) - Size ({2}) - Rate ({3:P02})", _SaveString, StringFromSize(_ZipMaker.ZipTotalSize), StringFromSize(_Bytes), CDbl(_Bytes) / CDbl(_ZipMaker.ZipTotalSize))
         RaiseEvent ProgressSavingFinished(Me, e)
-        If BSA_OpenWhenFinished.Checked = ButtonCheckState.Unchecked Then
+        If BSA_OpenWhenFinished.Checked = ButtonCheckState.Checked Then
             Process.Start(New ProcessStartInfo("explorer.exe", _ZipLocation))
         End If
     End Sub

@@ -26,7 +26,7 @@ Public Class ProgressViewerTests
     ''' Runs the action while a timer, ticking in the modal loop of the message box the action opens,
     ''' clicks the box's button; returns the box's caption.
     ''' </summary>
-    Private Shared Function Answer(reply As String, action As Action) As String
+    Friend Shared Function Answer(reply As String, action As Action) As String
         Dim caption As String = Nothing
         Using t As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
             AddHandler t.Tick, Sub()
@@ -82,7 +82,7 @@ Public Class ProgressViewerTests
     ''' A fake explorer.exe, first on PATH, leaves the folder it was given in a marker file.
     ''' </summary>
     <Fact>
-    Public Sub OpenZipLocationClickedOnceOpensTheFolderAtTheFinish()
+    Public Sub OpenZipLocationWhenFinishedOpensTheFolderAtTheFinish()
         Dim p As New ZipperFormPanel, finished As Boolean, oldPath = Environment.GetEnvironmentVariable("PATH")
         AddHandler p.ZipCreationFinished, Sub() finished = True
         Using s As New Sandbox(p)
@@ -91,9 +91,7 @@ Public Class ProgressViewerTests
             Process.Start("chmod", "+x """ & fake & """").WaitForExit()
             Environment.SetEnvironmentVariable("PATH", Path.GetDirectoryName(fake) & Path.PathSeparator & oldPath)
             Try
-                Dim open = Spec(p, "Open Zip Location When Finished")
-                open.PerformClick()
-                Assert.Equal(ButtonCheckState.Unchecked, open.Checked)
+                Assert.Equal(ButtonCheckState.Checked, Spec(p, "Open Zip Location When Finished").Checked)
                 StartZip(p, out, s.MakeFile("a.bin"))
                 Sandbox.Pump(Function() finished AndAlso File.Exists(marker), 20)
             Finally
