@@ -42,8 +42,8 @@ Public Class PanelZipDesigner
 
     Public Sub New()
         InitializeComponent()
-        ' DoWork calls SetVisualState and changes controls from the worker thread. This setting
-        ' switches off the check that would otherwise make those calls throw
+        ' The inner zips' makers show their state beside their nodes from their workers'
+        ' threads. This setting switches off the check that would otherwise make those calls throw
         ' InvalidOperationException while debugging.
         System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
         InitializeDesign()
@@ -299,6 +299,8 @@ Public Class PanelZipDesigner
         Return fs.ToArray
     End Function
     Private Sub UpdateImagesList(ByVal filespaths As String())
+        ' The tree draws from this list, so it is changed on the tree's thread.
+        If InvokeRequired Then Invoke(New Action(Of String())(AddressOf UpdateImagesList), New Object() {filespaths}) : Exit Sub
         Dim ext As String
         For Each f As String In filespaths
             ext = IO.Path.GetExtension(f)
@@ -334,6 +336,9 @@ Public Class PanelZipDesigner
         ' These slots come from the callers' object arrays: 0 is the action, 1 is the target node,
         ' and 2 is the import payload. Changing the order in one place breaks the other.
         Dim args As Object() = e.Argument, _type As DesignAction = args(0), _node As ComponentFactory.Krypton.Toolkit.KryptonTreeNode = args(1)
+        ' Delete, Clear and Clean change nodes in the tree, so they run on the tree's thread. The
+        ' imports build their nodes here, off the tree, and ProgressChanged attaches them.
+        If InvokeRequired AndAlso _type <> DesignAction.ImportFiles AndAlso _type <> DesignAction.ImportFolder Then Invoke(New System.ComponentModel.DoWorkEventHandler(AddressOf _DesignWorker_DoWork), sender, e) : Exit Sub
         SetVisualState(DesignerVisualState.Suspended)
         Select Case _type
             Case DesignAction.ImportFiles
@@ -436,10 +441,11 @@ Public Class PanelZipDesigner
         End Select
     End Sub
     Private Sub _DesignWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _DesignWorker.RunWorkerCompleted
-        ' Reading e.Result rethrows any exception raised in DoWork, wrapped in a
-        ' TargetInvocationException. SelectNode also re-enables the tree that the callers
-        ' disabled.
-        SelectNode(DirectCast(e.Result, ComponentFactory.Krypton.Toolkit.KryptonTreeNode))
+        ' Reading e.Result would rethrow an exception raised in DoWork: a failed job is shown, and
+        ' the node it was given is selected again. SelectNode also re-enables the tree that the
+        ' callers disabled.
+        If e.Error IsNot Nothing Then ComponentFactory.Krypton.Toolkit.KryptonMessageBox.Show(e.Error.Message, "Zipper - Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        SelectNode(DirectCast(If(e.Error Is Nothing, e.Result, _SelectedNode), ComponentFactory.Krypton.Toolkit.KryptonTreeNode))
         If _DroppedFolders.Count > 0 Then ImportFolder(_DroppedFolders.Dequeue)
     End Sub
 
@@ -575,6 +581,8 @@ Public Class PanelZipDesigner
     End Sub
 
     Private Sub SetVisualState(ByVal state As DesignerVisualState)
+        ' The designer's worker calls this too: the controls are changed on their own thread.
+        If InvokeRequired Then Invoke(New Action(Of DesignerVisualState)(AddressOf SetVisualState), state) : Exit Sub
         Me.SuspendLayout()
         _IsCreating = False
         ' The entry is shown again on every call, and only the two root states hide it.
@@ -829,6 +837,7 @@ Public Class PanelZipDesigner
     ''' </summary>
     Public Sub CreateInnerZips(ByVal filters As List(Of Filter))
         _TempsLocations = New List(Of String)
+        _InnersSaved = 0
         _InnersCount = Me.RootZipNode.InnerZipNodes.Count
         Me.ShowInnerZipsStats()
         _Filters = filters

@@ -71,6 +71,10 @@ Public Class DesignerTests
             Import(d, b, c)
             Assert.Equal({"a.txt", "b.txt", "c.txt"}, Sources(d.RootZipNode))
             Assert.Equal(6L, d.RootZipNode.Size)
+            ' A file gone before its import fails the job: it is shown, and the designer comes back.
+            Assert.Equal("Zipper - Error", ProgressViewerTests.Answer("OK", Sub() Import(d, Path.Combine(s.Dir, "gone.txt"))))
+            Assert.Same(d.RootZipNode, d.SelectedNode)
+            Assert.Equal(3, d.RootZipNode.Nodes.Count)
         End Using
     End Sub
 
@@ -159,7 +163,8 @@ Public Class DesignerTests
     <Fact>
     Public Sub DeletingTheRootResetsTheDesigner()
         Dim d As New PanelZipDesigner, deleted As Boolean
-        AddHandler d.RootZipNodeDeleted, Sub() deleted = True
+        ' The host hears of it on the designer's own thread, where its handler may change controls.
+        AddHandler d.RootZipNodeDeleted, Sub() deleted = Not d.InvokeRequired
         Using s As New Sandbox(d)
             Dim a = s.MakeFile("a.txt", "aaa")
             d.NewZip(ZipType.SimpleZip)
