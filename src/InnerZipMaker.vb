@@ -117,6 +117,7 @@ Public Class InnerZipMaker
         ResetProgressFields()
         _Filters = filters
         _BackMaker = New BackgroundWorker() With {.WorkerSupportsCancellation = True}
+        If _ZipFile IsNot Nothing Then _ZipFile.Dispose()
         _ZipFile = New ZipFile
         ' While files are being added, errors go to the ZipError event. SaveZip switches this to
         ' Throw so that save failures reach the Catch in _BackSaver_DoWork.
@@ -156,12 +157,18 @@ Public Class InnerZipMaker
         End If
     End Sub
     Private Sub _BackMaker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles _BackMaker.RunWorkerCompleted
-        RaiseEvent InnerZipMakerStateChanged(Me, New InnerZipMakerStateChanged("Loaded : " & _ZipFile.Count, Nothing))
+        ' A file that could not be added fails the zip: the error is reported and nothing is saved.
+        If e.Error IsNot Nothing Then
+            _IsWorking = False
+            RaiseEvent InnerZipMakerStateChanged(Me, New InnerZipMakerStateChanged("Error", e.Error))
+        Else
+            RaiseEvent InnerZipMakerStateChanged(Me, New InnerZipMakerStateChanged("Loaded : " & _ZipFile.Count, Nothing))
+        End If
         _BackMaker.Dispose()
         _BackMaker = Nothing
         ' Saving starts only after the making worker has completed, so every entry and its
         ' settings are in place first.
-        SaveZip(Utilities.ZipNodeTempFolder)
+        If e.Error Is Nothing Then SaveZip(Utilities.ZipNodeTempFolder)
     End Sub
     Private Sub SaveZip(location As String)
         ' Progress from the making phase is discarded, and the total is taken again from the node

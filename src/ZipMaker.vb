@@ -114,7 +114,10 @@ Public Class ZipMaker
 
     Public ReadOnly Property EllapsedTime As TimeSpan
         Get
-            Return Date.Now.TimeOfDay - _StartTime
+            ' The start is a time of day: a save that runs past midnight gets that day back.
+            Dim ellapsed As TimeSpan = Date.Now.TimeOfDay - _StartTime
+            If ellapsed < TimeSpan.Zero Then ellapsed += TimeSpan.FromDays(1)
+            Return ellapsed
         End Get
     End Property
 
@@ -202,6 +205,7 @@ Public Class ZipMaker
     Public Sub MakeZip()
         ResetProgressFields()
         _BackMaker = New BackgroundWorker With {.WorkerSupportsCancellation = True}
+        If _ZipFile IsNot Nothing Then _ZipFile.Dispose()
         _ZipFile = New ZipFile
         ' Errors while adding go to the ZipError event instead of being thrown. _Zip_ZipError acts
         ' only on Error_Saving.
@@ -256,7 +260,13 @@ Public Class ZipMaker
     End Sub
 
     Private Sub _BackMaker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles _BackMaker.RunWorkerCompleted
-        RaiseEvent ZipMakeFinished(Me, New ZipMakingEventArgs(_AddedSize, _ZipTotalSize, _AddedEntries, _EntriesTotal))
+        _IsWorking = False
+        ' A file that could not be added fails the zip: the error is reported and nothing is saved.
+        If e.Error Is Nothing Then
+            RaiseEvent ZipMakeFinished(Me, New ZipMakingEventArgs(_AddedSize, _ZipTotalSize, _AddedEntries, _EntriesTotal))
+        Else
+            RaiseEvent ZipSavingErrorOccured(Me, New ZipSavingErrorOccuredEventArgs(e.Error))
+        End If
         _BackMaker.Dispose()
         _BackMaker = Nothing
     End Sub

@@ -85,6 +85,12 @@ Public Class ZipMakerTests
             Dim root As New ZipNode(ZipType.SimpleZip) With {.Text = "z"}
             root.AddFileNode(New FileNode(s.MakeFile("r.bin")))
             Assert.IsType(Of ZipSavingErrorOccuredEventArgs)(Save(New ZipMaker(root, New List(Of Filter)), Path.Combine(s.Dir, "missing")))
+            ' Two files of one name in one folder of the archive: the second can't be added.
+            Dim twice As New ZipNode(ZipType.SimpleZip) With {.Text = "twice"}
+            twice.AddFileNode(New FileNode(s.MakeFile("x/a.txt", "x")))
+            twice.AddFileNode(New FileNode(s.MakeFile("y/a.txt", "y")))
+            Assert.IsType(Of ZipSavingErrorOccuredEventArgs)(Save(New ZipMaker(twice, New List(Of Filter)), s.Dir))
+            Assert.False(File.Exists(Path.Combine(s.Dir, "twice.zip")))
             Dim m As New ZipMaker(root, New List(Of Filter))
             AddHandler m.ZipSavingStarted, Sub() m.CancelZip()
             Assert.Equal("canceled", Save(m, s.Dir))
@@ -120,6 +126,17 @@ Public Class ZipMakerTests
             Finally
                 Directory.Delete(temp, True)
             End Try
+            ' An inner zip whose files can't all be added is not saved.
+            Dim twice As New ZipNode(ZipType.SimpleZip) With {.Text = "twice"}
+            tree.Nodes.Add(twice)
+            twice.AddFileNode(New FileNode(s.MakeFile("x/a.txt", "x")))
+            twice.AddFileNode(New FileNode(s.MakeFile("y/a.txt", "y")))
+            states.Clear()
+            AddHandler twice.Maker.InnerZipMakerStateChanged, Sub(x, e) states.Add(e.State)
+            twice.Maker.MakeSaveZip(New List(Of Filter))
+            Sandbox.Pump(Function() states.Count > 0 AndAlso {"Finished", "Error", "Canceled"}.Contains(states.Last))
+            Assert.Equal("Error", states.Last)
+            Assert.Null(twice.Maker.TempZipLocation)
         End Using
     End Sub
 
