@@ -232,10 +232,10 @@ Public Class FolderNode
         Next
 
         For Each fon As FolderNode In Me.FoldersNodes
-            ' A zero-size subfolder is removed without being scanned, and its paths are not added
-            ' to the list.
+            ' A zero-size subfolder is removed without being scanned, and its paths are added to
+            ' the list.
             If fon.Size = 0 Then
-                fon.Delete()
+                L.AddRange(fon.Delete())
             Else
                 L.AddRange(fon.Clean())
             End If
@@ -243,15 +243,15 @@ Public Class FolderNode
 
         For Each zn As ZipNode In Me.ZipNodes
             If zn.Size = 0 Then
-                zn.Delete()
+                L.AddRange(zn.Delete())
             Else
                 L.AddRange(zn.Clean())
             End If
         Next
 
-        ' This applies to the node Clean was called on as well. The paths returned by this Delete
-        ' are not kept.
-        If Me.Size = 0 Then Me.Delete()
+        ' This applies to the node Clean was called on as well, and the paths its Delete returns
+        ' are kept.
+        If Me.Size = 0 Then L.AddRange(Me.Delete())
 
         Return L
     End Function

@@ -169,23 +169,22 @@ Public Class ZipNode
             If IO.File.Exists(fn.SourcePath) = False Then result.Add(fn.Delete())
         Next
         For Each fn In FoldersNodes
-            ' Empty folders and zips are deleted without adding their results to the returned
-            ' list.
+            ' Empty folders and zips are deleted, and their results added to the returned list.
             If fn.Size = 0 Then
-                fn.Delete()
+                result.AddRange(fn.Delete())
             Else
                 result.AddRange(fn.Clean)
             End If
         Next
         For Each zn In ZipNodes
             If zn.Size = 0 Then
-                zn.Delete()
+                result.AddRange(zn.Delete())
             Else
                 result.AddRange(zn.Clean)
             End If
         Next
         ' After its children are cleaned, a zip that has become empty removes itself.
-        If Me.Size = 0 Then Delete()
+        If Me.Size = 0 Then result.AddRange(Delete())
         Return result
     End Function
     ''' <summary>
