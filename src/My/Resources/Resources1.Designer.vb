@@ -1,7 +1,0 @@
-Option Strict On
-Option Explicit On
-
-
-Namespace My.Resources
-
-End Namespace
