@@ -20,8 +20,6 @@ Public Class Comment
     End Sub
 
     Sub ApplyToZip(ByVal zip As ZipFile, ByVal zipinfos As String)
-        Dim newcomment As String = ""
-
         ' When EmbedZipInfos is set and Text is Nothing, the comment becomes a newline followed by
         ' the infos.
         zip.Comment = Text

@@ -218,7 +218,6 @@ Public Class InnerZipMaker
             End If
         Else
             _Resultfilesnodes = New List(Of FileNode)
-            Dim mainext = Utilities.Extension(_ZipNode.Type)
             If _ZipNode.Type = ZipType.SfxZip OrElse _ZipNode.Type = ZipType.SimpleZip Then
                 _Resultfilesnodes.Add(New FileNode(_ZipPath))
             Else

@@ -370,7 +370,6 @@ Public Class ZipMaker
             End If
         Else
             _Resultfilesnodes = New List(Of FileNode)
-            Dim _ext As String = Utilities.Extension(_ZipNode.Type)
             If _ZipNode.Type = ZipType.SfxZip OrElse _ZipNode.Type = ZipType.SimpleZip Then
                 _Resultfilesnodes.Add(New FileNode(_ZipPath))
             Else
