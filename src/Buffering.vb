@@ -21,8 +21,7 @@ Public Class Buffering
 
     Sub Reset()
         IOBS = ZipFile.BufferSizeDefault
-        ' The ^ operator yields a Double, and the assignment converts it to the Integer property.
-        ZCBS = 2 ^ 14 '16384
+        ZCBS = Ionic.Zlib.ZlibConstants.WorkingBufferSizeDefault
         ' DotNetZip uses parallel deflate only for entries larger than this many bytes.
         PDT = 2 ^ 19 '524288L
         PDMBP = 16
@@ -34,7 +33,7 @@ Public Class Buffering
     Sub Reset(ByVal propertyname As String)
         Select Case propertyname
             Case "IOBS" : Me.IOBS = ZipFile.BufferSizeDefault
-            Case "ZCBS" : Me.ZCBS = 2 ^ 14 '16384
+            Case "ZCBS" : Me.ZCBS = Ionic.Zlib.ZlibConstants.WorkingBufferSizeDefault
             Case "PDT" : Me.PDT = 2 ^ 19 '524288L
             Case "PDMBP" : Me.PDMBP = 16
         End Select
