@@ -189,9 +189,7 @@ Public Class InnerZipMaker
             _IsWorking = True
             Try
                 If _ZipNode.Type = ZipType.SfxZip Then
-                    Dim so As SelfExtractorSaveOptions
-                    so = _ZipNode.ZipSettings.SfxOptions.SfxSaveOptions
-                    _ZipFile.SaveSelfExtractor(_ZipPath, so)
+                    _ZipFile.SaveSelfExtractor(_ZipPath, _ZipNode.ZipSettings.SfxOptions.SfxSaveOptions)
                 Else
                     _ZipFile.Save(_ZipPath)
                 End If
@@ -278,7 +276,7 @@ Public Class InnerZipMaker
         End If
     End Sub
     Private Sub _Zip_ZipError(sender As Object, e As ZipErrorEventArgs) Handles _ZipFile.ZipError
-        If e.EventType = ZipProgressEventType.Error_Saving = True Then
+        If e.EventType = ZipProgressEventType.Error_Saving Then
             _ZipSavingError = e.Exception
             CancelZip()
         End If

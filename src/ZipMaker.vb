@@ -335,8 +335,7 @@ Public Class ZipMaker
             _IsWorking = True
             Try
                 If _ZipNode.Type = ZipType.SfxZip Then
-                    Dim _saveoptions As SelfExtractorSaveOptions = _ZipNode.ZipSettings.SfxOptions.SfxSaveOptions()
-                    _ZipFile.SaveSelfExtractor(_ZipPath, _saveoptions)
+                    _ZipFile.SaveSelfExtractor(_ZipPath, _ZipNode.ZipSettings.SfxOptions.SfxSaveOptions())
                 Else
                     _ZipFile.Save(_ZipPath)
                 End If

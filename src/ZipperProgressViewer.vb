@@ -145,16 +145,14 @@ Public Class ZipperProgressViewer
         ' The Cancel and Abort buttons stay disabled from load until saving starts. They are
         ' disabled again after a cancel.
         KH_Controls.Enabled = True
-        Dim _SaveString As String = String.Format("Saving...({0:P02})", _ZipMaker.ZipPercent)
-        KL_Status.Text = _SaveString
+        KL_Status.Text = String.Format("Saving...({0:P02})", _ZipMaker.ZipPercent)
     End Sub
     Private Sub _ZipMaker_ZipEntryReady(sender As Object, e As ZipEntryReadyEventArgs) Handles _ZipMaker.ZipEntryReady
         If InvokeRequired Then Invoke(New EventHandler(Of ZipEntryReadyEventArgs)(AddressOf _ZipMaker_ZipEntryReady), sender, e) : Exit Sub
         ' The image list is keyed by extension with its dot, as GetExtension returns it, for
         ' example ".txt".
         ShowEntryHeading(ZDesigner.Designer.ImagesList.Images(IO.Path.GetExtension(e.EntryFileName)), IO.Path.GetFileName(e.EntryFileName))
-        Dim _SaveString As String = String.Format("Saving...({0:P02})", _ZipMaker.ZipPercent)
-        KL_Status.Text = _SaveString
+        KL_Status.Text = String.Format("Saving...({0:P02})", _ZipMaker.ZipPercent)
     End Sub
     Private Sub _ZipMaker_ZipSavingUpdated(sender As Object, e As EventArgs) Handles _ZipMaker.ZipSavingUpdated
         If InvokeRequired Then Invoke(New EventHandler(Of EventArgs)(AddressOf _ZipMaker_ZipSavingUpdated), sender, e) : Exit Sub
@@ -163,8 +161,7 @@ Public Class ZipperProgressViewer
         Call ShowZipProgress()
         Call ShowEntryProgress()
         Call ShowProgressFields()
-        Dim _SaveString As String = String.Format("Saving...({0:P02})", _ZipMaker.ZipPercent)
-        KL_Status.Text = _SaveString
+        KL_Status.Text = String.Format("Saving...({0:P02})", _ZipMaker.ZipPercent)
 
         Me.ResumeLayout()
     End Sub
@@ -181,7 +178,7 @@ Public Class ZipperProgressViewer
         ' The rate is the summed size of the replacement nodes over the total size. For example,
         ' 30 MB over 120 MB gives 25.00 %. If the total is 0, Double division gives NaN or
         ' Infinity here instead of throwing.
-        KL_Status.Text = String.Format("{0} - Size ({1}) - Size ({2}) - Rate ({3:P02})", _SaveString, StringFromSize(_ZipMaker.ZipTotalSize), StringFromSize(_Bytes), CDbl(_Bytes) / CDbl(_ZipMaker.ZipTotalSize))
+        KL_Status.Text = String.Format("{0} - Size ({1}) - Size ({2}) - Rate ({3:P02})", _SaveString, StringFromSize(_ZipMaker.ZipTotalSize), StringFromSize(_Bytes), _Bytes / _ZipMaker.ZipTotalSize)
         RaiseEvent ProgressSavingFinished(Me, e)
         If BSA_OpenWhenFinished.Checked = ButtonCheckState.Checked Then
             Process.Start(New ProcessStartInfo("explorer.exe", _ZipLocation))
