@@ -13,11 +13,11 @@ Public Class Filter
     ''' Builds the shared default filter, which stores these extensions without compression.
     ''' </summary>
     Shared Sub New()
-        Dim defimagefilter As New Filter
-        defimagefilter.Name = "Already Compressed"
-        defimagefilter.Method = CompressionMethod.None
-        defimagefilter.Level = CompressionLevel.None
-        _DefaultFilter = defimagefilter
+        Dim alreadycompressed As New Filter
+        alreadycompressed.Name = "Already Compressed"
+        alreadycompressed.Method = CompressionMethod.None
+        alreadycompressed.Level = CompressionLevel.None
+        _DefaultFilter = alreadycompressed
         With _DefaultFilter.FilteredExtensions
             .AddRange({".zip", ".chm", ".exe"})
             ' D2 pads to two digits, giving .z01 through .z99.
