@@ -48,11 +48,11 @@ Public Class PanelZipDesigner
         System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False
         InitializeDesign()
     End Sub
-    Private Sub ZipDesigner_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub PanelZipDesigner_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Initial enables only New Zip, because nothing else can act before a root exists.
         SetVisualState(DesignerVisualState.Initial)
     End Sub
-    Private Sub ZipDesigner_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+    Private Sub PanelZipDesigner_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         DisposeDesign()
     End Sub
 
@@ -142,7 +142,7 @@ Public Class PanelZipDesigner
     ''' that cast valid from the toolbar.
     ''' </summary>
     Public Sub NewZip(ByVal type As ZipType)
-        Dim rzn As ZipNode, zn As ZipNode
+        Dim zn As ZipNode
         Select Case type
             Case ZipType.SimpleZip
                 If _RootZipNode Is Nothing Then
@@ -152,8 +152,8 @@ Public Class PanelZipDesigner
                     SelectNode(_RootZipNode)
                     RaiseEvent RootZipNodeCreated(Me, New RootZipNodeCreatedEventArgs(_RootZipNode))
                 Else
-                    rzn = New ZipNode(type)
-                    DirectCast(_SelectedNode, IContainable).AddZipNode(rzn)
+                    zn = New ZipNode(type)
+                    DirectCast(_SelectedNode, IContainable).AddZipNode(zn)
                 End If
             Case ZipType.SplitZip
                 If _RootZipNode Is Nothing Then
@@ -232,29 +232,29 @@ Public Class PanelZipDesigner
     Public Sub ConvertZipToFolder()
         SetVisualState(DesignerVisualState.Suspended)
         Dim _parent As ComponentFactory.Krypton.Toolkit.KryptonTreeNode = DirectCast(Me.SelectedNode.Parent, ComponentFactory.Krypton.Toolkit.KryptonTreeNode)
-        Dim _var_old As ZipNode = DirectCast(Me.SelectedNode, ZipNode)
-        Dim _var_new As New FolderNode With {.Text = _var_old.Text}
+        Dim oldzipnode As ZipNode = DirectCast(Me.SelectedNode, ZipNode)
+        Dim newfoldernode As New FolderNode With {.Text = oldzipnode.Text}
         ' Each child is removed before it is added, because a TreeNode cannot have two parents at
         ' once.
-        For Each fn As FolderNode In _var_old.FoldersNodes
-            _var_old.Nodes.Remove(fn)
-            _var_new.AddFolderNode(fn)
+        For Each fn As FolderNode In oldzipnode.FoldersNodes
+            oldzipnode.Nodes.Remove(fn)
+            newfoldernode.AddFolderNode(fn)
         Next
-        For Each zn As ZipNode In _var_old.ZipNodes
-            _var_old.Nodes.Remove(zn)
-            _var_new.AddZipNode(zn)
+        For Each zn As ZipNode In oldzipnode.ZipNodes
+            oldzipnode.Nodes.Remove(zn)
+            newfoldernode.AddZipNode(zn)
         Next
-        For Each fn As FileNode In _var_old.FilesNodes
-            _var_old.Nodes.Remove(fn)
-            _var_new.AddFileNode(fn)
+        For Each fn As FileNode In oldzipnode.FilesNodes
+            oldzipnode.Nodes.Remove(fn)
+            newfoldernode.AddFileNode(fn)
         Next
         ' The new folder takes only the old node's text and children, and the parent's
         ' AddFolderNode decides where it goes. The old node's size leaves the parent first, since
         ' AddFolderNode adds the new one's.
-        DirectCast(_parent, IContainable).UpdateSize(-_var_old.Size)
-        _parent.Nodes.Remove(_var_old)
-        DirectCast(_parent, IContainable).AddFolderNode(_var_new)
-        SelectNode(_var_new)
+        DirectCast(_parent, IContainable).UpdateSize(-oldzipnode.Size)
+        _parent.Nodes.Remove(oldzipnode)
+        DirectCast(_parent, IContainable).AddFolderNode(newfoldernode)
+        SelectNode(newfoldernode)
 
     End Sub
     Public Sub ConvertFolderToZip(ByVal type As ZipType)
@@ -262,26 +262,26 @@ Public Class PanelZipDesigner
         ' state that fits the new node.
         SetVisualState(DesignerVisualState.Suspended)
         Dim _parent As ComponentFactory.Krypton.Toolkit.KryptonTreeNode = DirectCast(Me.SelectedNode.Parent, ComponentFactory.Krypton.Toolkit.KryptonTreeNode)
-        Dim _var_old As FolderNode = DirectCast(Me.SelectedNode, FolderNode)
-        Dim _var_new As New ZipNode(type) With {.Text = _var_old.Text}
+        Dim oldfoldernode As FolderNode = DirectCast(Me.SelectedNode, FolderNode)
+        Dim newzipnode As New ZipNode(type) With {.Text = oldfoldernode.Text}
         ' As in ConvertZipToFolder, children are detached first because a node may belong to only
         ' one parent.
-        For Each fn As FolderNode In _var_old.FoldersNodes
-            _var_old.Nodes.Remove(fn)
-            _var_new.AddFolderNode(fn)
+        For Each fn As FolderNode In oldfoldernode.FoldersNodes
+            oldfoldernode.Nodes.Remove(fn)
+            newzipnode.AddFolderNode(fn)
         Next
-        For Each zn As ZipNode In _var_old.ZipNodes
-            _var_old.Nodes.Remove(zn)
-            _var_new.AddZipNode(zn)
+        For Each zn As ZipNode In oldfoldernode.ZipNodes
+            oldfoldernode.Nodes.Remove(zn)
+            newzipnode.AddZipNode(zn)
         Next
-        For Each fn As FileNode In _var_old.FilesNodes
-            _var_old.Nodes.Remove(fn)
-            _var_new.AddFileNode(fn)
+        For Each fn As FileNode In oldfoldernode.FilesNodes
+            oldfoldernode.Nodes.Remove(fn)
+            newzipnode.AddFileNode(fn)
         Next
-        DirectCast(_parent, IContainable).UpdateSize(-_var_old.Size)
-        _parent.Nodes.Remove(_var_old)
-        DirectCast(_parent, IContainable).AddZipNode(_var_new)
-        SelectNode(_var_new)
+        DirectCast(_parent, IContainable).UpdateSize(-oldfoldernode.Size)
+        _parent.Nodes.Remove(oldfoldernode)
+        DirectCast(_parent, IContainable).AddZipNode(newzipnode)
+        SelectNode(newzipnode)
     End Sub
 
     ''' <summary>
@@ -873,13 +873,13 @@ Public Class PanelZipDesigner
     ''' </summary>
     Private Sub SomeInnerZipNodeCreated(ByVal sender As Object, ByVal e As ZipSavingFinishedEventArgs)
         RemoveHandler DirectCast(sender, ZipNode).InnerZipNodeCreated, AddressOf SomeInnerZipNodeCreated
-        Dim updaterfilespaths As New List(Of String)
+        Dim replacementfilespaths As New List(Of String)
         For Each x As FileNode In e.ReplacementFilesNodes
-            updaterfilespaths.Add(x.SourcePath)
+            replacementfilespaths.Add(x.SourcePath)
         Next
         ' Icons are registered before the nodes are added, so their extension keys resolve in the
         ' image list.
-        Me.UpdateImagesList(updaterfilespaths.ToArray)
+        Me.UpdateImagesList(replacementfilespaths.ToArray)
         ' Maker is read before the node is deleted.
         _TempsLocations.Add(DirectCast(sender, ZipNode).Maker.TempZipLocation)
         ' Replace adds the files to the zip's parent with the zip's own entry settings, then

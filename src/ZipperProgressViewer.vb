@@ -3,7 +3,7 @@ Imports Ionic.Zip
 
 Public Class ZipperProgressViewer
 #Region "Previews"
-    Private Sub ZipProgressViewer_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub ZipperProgressViewer_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' Handlers below write to controls directly, with no Invoke. This turns off the runtime
         ' check that would throw when such a write comes from a thread other than the UI thread.
         ' The setting is shared by every control, not just this one.

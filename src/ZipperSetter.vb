@@ -2,7 +2,7 @@ Imports ComponentFactory.Krypton.Toolkit
 
 Public Class ZipperSetter
 
-    Private Sub ZipSetter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ZipperSetter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Control.CheckForIllegalCrossThreadCalls = False
     End Sub
 
