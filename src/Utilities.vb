@@ -136,8 +136,7 @@ Public Module Utilities
                 compoption = "None"
             Case CompressionMethod.Deflate
                 compoption = "Deflate"
-            ' Matched by raw value and labelled BZip2. ToIndex maps the same value to index 2.
-            Case 12
+            Case CompressionMethod.BZip2
                 compoption = "BZip2"
         End Select
 
@@ -158,7 +157,7 @@ Public Module Utilities
                 Return 0
             Case CompressionMethod.Deflate
                 Return 1
-            Case 12
+            Case CompressionMethod.BZip2
                 Return 2
             Case Else
                 Return -1
